@@ -1,0 +1,6 @@
+''' <summary>
+''' The About window.
+''' </summary>
+Public Class Form3
+
+End Class
