@@ -3,7 +3,6 @@
 set -u
 cd "$(dirname "$0")"
 if [ -z "${DISPLAY:-}" ]; then exec xvfb-run -a "$0" "$@"; fi
-export MONO_IOMAP=all
 dotnet build All.slnx || exit 1
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 status=0
