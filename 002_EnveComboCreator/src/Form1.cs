@@ -822,9 +822,12 @@ namespace EnveComboCreator
             {
                 var withBlock = this;
                 // Counts from 1 to NumberNames and reads MyName[k - 1], so a count of 3 reads
-                // indices 0, 1 and 2. A count of zero adds nothing.
+                // indices 0, 1 and 2. A count of zero adds nothing. The list is filled anew on each
+                // import, leaving out the names already moved to ListBox2.
+                ListBox1.Items.Clear();
                 for (k = 1; k <= NumberNames; k++)
-                    ListBox1.Items.Add(MyName[k - 1]);
+                    if (!ListBox2.Items.Contains(MyName[k - 1]))
+                        ListBox1.Items.Add(MyName[k - 1]);
             }
 
             // Shown after every import, including when GetNameList returned no names.

@@ -45,6 +45,11 @@ public class EnveComboCreatorTests : IDisposable
         Click("Button2");
         Assert.Equal(new[] { "DCon1", "DCon2", "Wind1" }, Items("ListBox1"));
         Assert.Equal(new[] { "Load Combinations Imported" }, Dialogs.Messages);
+        Import("DCon1");
+        Click("Button1");
+        Click("Button2");
+        Assert.Equal(new[] { "DCon2", "Wind1" }, Items("ListBox1"));
+        Assert.Equal(new[] { "DCon1" }, Items("ListBox2"));
     }
 
     [Fact]
