@@ -78,8 +78,7 @@ namespace WindowsFormsApplication1
             chart1.Series["S2"].ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Line;
             chart1.Series["S3"].ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Line;
             
-            // The edition is read again from the radio buttons on each redraw. This keeps the
-            // drawing in step with the buttons after button2_Click overwrites ver from label9.
+            // The edition is read again from the radio buttons on each redraw.
             if (radioButton1.Checked == true)
             {
                 ver = 3;
@@ -506,7 +505,9 @@ namespace WindowsFormsApplication1
         {
             period = Convert.ToDouble(label1.Text);
             step = Convert.ToDouble(label2.Text);
-            // This also replaces the ver field that chart1_MouseMove reads.
+            // ver holds the edition to write until the export ends; the edition on show, which
+            // chart1_MouseMove and button4_Click read, is put back after it.
+            int shown = ver;
             ver = Convert.ToInt32(label9.Text);
 
             // Only editions 3 and 4 get a name. Any other value leaves namme as it was, which is
@@ -741,6 +742,7 @@ namespace WindowsFormsApplication1
 
                 sw.Close();
             }
+            ver = shown;
         }
         /// <summary>
         /// Moves the cursor marker to the period under the mouse and updates the readouts. The

@@ -107,10 +107,13 @@ public class SpectrumTests : IDisposable
     [Fact]
     public void ExportWritesTheChosenCurve()
     {
+        form.radioButton11.Checked = true;
         string[] lines = Export(dialog => { }).Split(new[] { Environment.NewLine }, StringSplitOptions.RemoveEmptyEntries);
         Assert.Equal(new[] { "0          1", "0.15       2.75", "0.7        2.75" }, lines.Take(3));
         Assert.StartsWith("0.8        2.51", lines[12]);
         Assert.StartsWith("5          0.74", lines.Last());
+        MoveMouse(44 + 2 * 80);
+        Assert.Equal(2, Points("S5").Single().XValue);
     }
 
     [Fact]
