@@ -362,8 +362,10 @@ Public Class Form1
         ret = SapModel.RespCombo.GetNameList(NumberCombos, MyCombos)
 
         ' populate combo boxes
-        ComboBox1.Items.AddRange(MyCombos)
-        ComboBox1.Text = ComboBox1.Items.Item(0)
+        If NumberCombos > 0 Then
+            ComboBox1.Items.AddRange(MyCombos)
+            ComboBox1.Text = ComboBox1.Items.Item(0)
+        End If
 
         ' DataGridView
         DataGridView1.Rows.Clear()

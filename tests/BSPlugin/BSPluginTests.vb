@@ -69,6 +69,14 @@ Public Class BSPluginTests
         Assert.Equal("DCon1", Find(Of ComboBox)("ComboBox1").Text)
         Assert.Equal({"Story", "Beam", "Load Combination", "Tu (tonf.m)", " phi*Tcr (tonf.m)", "T modifier"},
                      Find(Of DataGridView)("DataGridView1").Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
+        Dim NoCombos As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(NoCombos, IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SampleModel.e2k")).Where(Function(Line) Not Line.Contains("COMBO")))
+        aHost.Start(NoCombos)
+        IO.File.Delete(NoCombos)
+        Dim Opened As Form1 = Application.OpenForms.OfType(Of Form1)().Last()
+        Assert.NotSame(aForm, Opened)
+        Assert.True(Opened.Visible)
+        Assert.Equal(0, CType(Opened.Controls.Find("ComboBox1", True)(0), ComboBox).Items.Count)
     End Sub
 
     <Fact>
