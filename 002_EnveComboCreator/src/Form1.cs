@@ -860,9 +860,14 @@ namespace EnveComboCreator
             string mycases;
             int isENVE = 1;
             // Creates the combination named by TextBox1 with combo type 1, which the local name
-            // marks as envelope. The status in ret is not checked, so an empty or existing name
-            // still runs the loop below.
+            // marks as envelope. An empty or existing name is refused, and then no members are
+            // added, so an existing combination is left as it was.
             ret = SapModel.RespCombo.Add(TextBox1.Text, isENVE);
+            if (ret != 0)
+            {
+                Interaction.MsgBox(TextBox1.Text + " could not be added", MsgBoxStyle.Critical, "ETABS Envelope Combination Creator");
+                return;
+            }
 
             {
                 var withBlock = this;
@@ -882,8 +887,7 @@ namespace EnveComboCreator
                 }
             }
 
-            // Shown after the loop whatever values ret held, so this message does not confirm that
-            // the API calls succeeded.
+            // Shown after the loop whatever values SetCaseList returned in ret.
             Interaction.MsgBox(TextBox1.Text + " has been successfully added", MsgBoxStyle.Information, "ETABS Envelope Combination Creator");// My Message, My Style, My Title Text
 
         }

@@ -103,6 +103,10 @@ public class EnveComboCreatorTests : IDisposable
         Assert.EndsWith("ENV  type 1" + Environment.NewLine
             + "    LoadCombo  DCon1  1" + Environment.NewLine
             + "    LoadCombo  Wind1  1" + Environment.NewLine, Host.Report(model));
+        Find<TextBox>("TextBox1").Text = "DCon2";
+        Click("Button4");
+        Assert.Equal(new[] { "DCon2 could not be added" }, Dialogs.Messages);
+        Assert.StartsWith("DCon2  type 0" + Environment.NewLine + "Wind1", Host.Report(model));
     }
 
     [Theory]
