@@ -44,9 +44,9 @@ Public Class Form1
         Dim ret As Integer = -1
         Dim NumberNames As Long
         Dim MyName() As String
-        Dim StoryIndex As Integer
-        Dim ComboIndex As Integer
-        Dim NumbComb As Integer
+        Dim FrameIndex As Integer
+        Dim ComboCount As Integer
+        Dim NumberSelected As Integer
 
         Dim SelectedFrames() As String
         Dim Def As Long
@@ -54,32 +54,32 @@ Public Class Form1
         Dim i As Integer
         Dim j As Integer
         Dim Tu() As Double
-        Dim ModifierTu() As Single
+        Dim PhiTcr() As Single
         Dim RecProp As String
         Dim RecMaterial As String
-        Dim FileName As String
+        Dim SAuto As String
         Dim RecFileName As String
         Dim Comment As String
         Dim GUID As String
         Dim t2 As Double
         Dim t3 As Double
-        Dim ColorTopRight As Long
-        Dim ColorTopMiddle As Long
-        Dim ColorTopLeft As Long
+        Dim Color As Long
+        Dim SSType As Long
+        Dim SSHysType As Long
         Dim FC As Double
         Dim IsLightweight As Boolean
-        Dim FCsPercentLightweight As Double
-        Dim ShearStrengthReductionFactor As Double
-        Dim LimitShearStrengthReinfSteel As Double
-        Dim StartPopOrEndPop As Double
-        Dim MinNumBars As Double
+        Dim FcsFactor As Double
+        Dim StrainAtFc As Double
+        Dim StrainUltimate As Double
+        Dim FrictionAngle As Double
+        Dim DilatationalAngle As Double
         Dim phiT As Single
 
         Dim FMaxStep As Integer
         Dim Modifier() As Double
         Dim PropModifier() As Double
-        Dim Modifier1() As Double
-        Dim MaxUsef As Double
+        Dim NewModifier() As Double
+        Dim MaxError As Double
         Dim MaxTolerance As Single
         Dim MaxValue() As Double
         Dim MaxComboIndex() As Integer
@@ -104,62 +104,62 @@ Public Class Form1
 
         ' CDbl throws on non-numeric text. The exception is caught in RunTcr_Click_1, which ends
         ' the run.
-        phiT = CDbl(TextBox1.Text) + 0
+        phiT = CDbl(TextBox1.Text)
         ' Tolerance is entered in kgf.m and scaled by 100 to kgf.cm, the unit Tu is read in. The
         ' default 10 becomes 1000.
-        MaxTolerance = (CDbl(TextBox3.Text) + 0) * 100
+        MaxTolerance = CDbl(TextBox3.Text) * 100
         ret = SapModel.SetModelIsLocked(False)
-        ' Every force, dimension and f'c below is read in kgf and cm. The formula at ModifierTu
+        ' Every force, dimension and f'c below is read in kgf and cm. The formula at PhiTcr
         ' and the /100000 conversion to tonf.m depend on this unit setting.
         ret = SapModel.SetPresentUnits(eUnits.kgf_cm_C)
 
         ' get the list of all frames
         ret = SapModel.FrameObj.GetNameList(NumberNames, MyName)
 
-        NumbComb = 0
-        For StoryIndex = 0 To NumberNames - 1
+        NumberSelected = 0
+        For FrameIndex = 0 To NumberNames - 1
             ' get the frame obj design procedure
-            ret = SapModel.FrameObj.GetDesignProcedure(MyName(StoryIndex), Def)
+            ret = SapModel.FrameObj.GetDesignProcedure(MyName(FrameIndex), Def)
 
             ' Only frames with concrete frame design (procedure 2) and beam orientation (2) are
-            ' kept. With none, NumbComb stays 0 and no frame loop runs.
+            ' kept. With none, NumberSelected stays 0 and no frame loop runs.
             If Def = 2 Then
-                ret = SapModel.FrameObj.GetDesignOrientation(MyName(StoryIndex), Ori)
+                ret = SapModel.FrameObj.GetDesignOrientation(MyName(FrameIndex), Ori)
                 If Ori = 2 Then
 
-                    ReDim Preserve SelectedFrames(NumbComb)
-                    SelectedFrames(NumbComb) = MyName(StoryIndex)
-                    NumbComb = NumbComb + 1
+                    ReDim Preserve SelectedFrames(NumberSelected)
+                    SelectedFrames(NumberSelected) = MyName(FrameIndex)
+                    NumberSelected = NumberSelected + 1
                 End If
             End If
-        Next StoryIndex
+        Next FrameIndex
 
         ' Sets the section-level torsion modifier (index 3) to 1, so that only the frame-object
         ' modifier changes between passes.
-        For StoryIndex = 0 To NumbComb - 1
-            ret = SapModel.FrameObj.GetSection(SelectedFrames(StoryIndex), RecProp, FileName)
+        For FrameIndex = 0 To NumberSelected - 1
+            ret = SapModel.FrameObj.GetSection(SelectedFrames(FrameIndex), RecProp, SAuto)
             ret = SapModel.PropFrame.GetModifiers(RecProp, PropModifier)
             PropModifier(3) = 1
             ret = SapModel.PropFrame.SetModifiers(RecProp, PropModifier)
         Next
 
         ' This count includes the "All Design Combo" entry at index 0.
-        ComboIndex = ComboBox2.Items.Count
+        ComboCount = ComboBox2.Items.Count
 
-        ReDim Modifier1(NumbComb)
+        ReDim NewModifier(NumberSelected)
         ' TUAll(0) is never written, so it stays 0 and cannot win the maximum search below.
-        ReDim TUAll(ComboIndex)
-        ReDim MaxComboIndex(NumbComb)
-        ReDim LName(NumbComb)
-        ReDim DName(NumbComb)
-        ReDim Tu(NumbComb)
-        ReDim ModifierTu(NumbComb)
-        ReDim MaxValue(NumbComb)
+        ReDim TUAll(ComboCount)
+        ReDim MaxComboIndex(NumberSelected)
+        ReDim LName(NumberSelected)
+        ReDim DName(NumberSelected)
+        ReDim Tu(NumberSelected)
+        ReDim PhiTcr(NumberSelected)
+        ReDim MaxValue(NumberSelected)
 
         ' When checked, every beam starts from a torsion modifier of 1. When unchecked, the run
         ' continues from the modifiers already in the model.
         If CheckBox1.Checked = True Then
-            For i = 0 To NumbComb - 1
+            For i = 0 To NumberSelected - 1
                 ret = SapModel.FrameObj.GetModifiers(SelectedFrames(i), Modifier)
                 Modifier(3) = 1
                 ret = SapModel.FrameObj.SetModifiers(SelectedFrames(i), Modifier)
@@ -173,39 +173,39 @@ Public Class Form1
         While FMaxStep < CDbl(TextBox2.Text) + 2
             ' Analysis locks the model, so the modifier writes further down unlock it again first.
             ret = SapModel.Analyze.RunAnalysis
-            For StoryIndex = 0 To NumbComb - 1
-                ret = SapModel.FrameObj.GetModifiers(SelectedFrames(StoryIndex), Modifier)
-                ret = SapModel.FrameObj.GetSection(SelectedFrames(StoryIndex), RecProp, FileName)
-                ret = SapModel.FrameObj.GetLabelFromName(SelectedFrames(StoryIndex), DName(StoryIndex), LName(StoryIndex))
-                ret = SapModel.PropFrame.GetRectangle(RecProp, RecFileName, RecMaterial, t3, t2, ColorTopRight, Comment, GUID)
-                ret = SapModel.PropMaterial.GetOConcrete(RecMaterial, FC, IsLightweight, FCsPercentLightweight, ColorTopMiddle, ColorTopLeft, ShearStrengthReductionFactor, LimitShearStrengthReinfSteel, StartPopOrEndPop, MinNumBars)
+            For FrameIndex = 0 To NumberSelected - 1
+                ret = SapModel.FrameObj.GetModifiers(SelectedFrames(FrameIndex), Modifier)
+                ret = SapModel.FrameObj.GetSection(SelectedFrames(FrameIndex), RecProp, SAuto)
+                ret = SapModel.FrameObj.GetLabelFromName(SelectedFrames(FrameIndex), DName(FrameIndex), LName(FrameIndex))
+                ret = SapModel.PropFrame.GetRectangle(RecProp, RecFileName, RecMaterial, t3, t2, Color, Comment, GUID)
+                ret = SapModel.PropMaterial.GetOConcrete(RecMaterial, FC, IsLightweight, FcsFactor, SSType, SSHysType, StrainAtFc, StrainUltimate, FrictionAngle, DilatationalAngle)
 
                 ' Cracking torque phi*(1/3)*sqrt(f'c)*Acp^2/pcp, with f'c converted to MPa and the
                 ' result converted back to kgf.cm. Example: f'c = 280, 60x30 cm, phiT = 0.75 gives
                 ' 0.25*5.240*1800^2/180*10.197, about 240,450 kgf.cm = 2.405 tonf.m.
-                ModifierTu(StoryIndex) = ((1 / 3) * phiT * (FC * 9.80665 / 100) ^ 0.5 * (t3 * t2) ^ 2 / (2 * (t3 + t2))) * 100 / 9.80665
+                PhiTcr(FrameIndex) = ((1 / 3) * phiT * (FC * 9.80665 / 100) ^ 0.5 * (t3 * t2) ^ 2 / (2 * (t3 + t2))) * 100 / 9.80665
                 ' Clears earlier selections so that FrameForce returns only the chosen
                 ' combination.
                 ret = SapModel.Results.Setup.DeselectAllCasesAndCombosForOutput
                 If RadioButton1.Checked = True Then 'select one
                     ret = SapModel.Results.Setup.SetComboSelectedForOutput(ComboBox1.Text, True)
-                    ret = SapModel.Results.FrameForce(SelectedFrames(StoryIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
+                    ret = SapModel.Results.FrameForce(SelectedFrames(FrameIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
                     ReDim Tor(NumResults)
                     For i = 0 To NumResults - 1
                         Tor(i) = 0
                     Next
-                    ret = SapModel.Results.FrameForce(SelectedFrames(StoryIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
-                    Tu(StoryIndex) = 0
+                    ret = SapModel.Results.FrameForce(SelectedFrames(FrameIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
+                    Tu(FrameIndex) = 0
                     For i = 0 To NumResults - 1
-                        If Tu(StoryIndex) < Math.Abs(Tor(i)) Then
-                            Tu(StoryIndex) = Math.Abs(Tor(i))
+                        If Tu(FrameIndex) < Math.Abs(Tor(i)) Then
+                            Tu(FrameIndex) = Math.Abs(Tor(i))
                         End If
                     Next
                 Else 'all design combo
                     If ComboBox2.Text = "All Design Combo" Then
-                        For j = 1 To ComboIndex - 1
+                        For j = 1 To ComboCount - 1
                             ret = SapModel.Results.Setup.SetComboSelectedForOutput(ComboBox2.Items(j), True)
-                            ret = SapModel.Results.FrameForce(SelectedFrames(StoryIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
+                            ret = SapModel.Results.FrameForce(SelectedFrames(FrameIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
                             TUAll(j) = 0
                             For i = 0 To NumResults - 1
                                 If TUAll(j) < Math.Abs(Tor(i)) Then
@@ -213,24 +213,24 @@ Public Class Form1
                                 End If
                             Next i
                         Next j
-                        Tu(StoryIndex) = 0
+                        Tu(FrameIndex) = 0
                         ' If every combination gives zero torsion, the row names the first design
                         ' combination instead of the "All Design Combo" entry.
-                        MaxComboIndex(StoryIndex) = 1
-                        For j = 0 To ComboIndex - 1
-                            If Tu(StoryIndex) < TUAll(j) Then
-                                Tu(StoryIndex) = TUAll(j)
-                                MaxComboIndex(StoryIndex) = j
+                        MaxComboIndex(FrameIndex) = 1
+                        For j = 0 To ComboCount - 1
+                            If Tu(FrameIndex) < TUAll(j) Then
+                                Tu(FrameIndex) = TUAll(j)
+                                MaxComboIndex(FrameIndex) = j
                             End If
                         Next j
 
                     Else 'only one design combo
                         ret = SapModel.Results.Setup.SetComboSelectedForOutput(ComboBox2.Text, True)
-                        ret = SapModel.Results.FrameForce(SelectedFrames(StoryIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
-                        Tu(StoryIndex) = 0
+                        ret = SapModel.Results.FrameForce(SelectedFrames(FrameIndex), ItemTypeElm, NumResults, Obj, ObjSta, Elm, ElmSta, LoadCase, eStep, StepNum, P, V2, V3, Tor, M2, M3)
+                        Tu(FrameIndex) = 0
                         For i = 0 To NumResults - 1
-                            If Tu(StoryIndex) < Math.Abs(Tor(i)) Then
-                                Tu(StoryIndex) = Math.Abs(Tor(i))
+                            If Tu(FrameIndex) < Math.Abs(Tor(i)) Then
+                                Tu(FrameIndex) = Math.Abs(Tor(i))
                             End If
                         Next i
                     End If
@@ -238,70 +238,70 @@ Public Class Form1
 
                 ' Demand below 100 kgf.cm (0.001 tonf.m) is treated as no torsion, which avoids
                 ' dividing by a near-zero Tu.
-                If Tu(StoryIndex) < 100 Then
-                    Modifier1(StoryIndex) = 1
+                If Tu(FrameIndex) < 100 Then
+                    NewModifier(FrameIndex) = 1
                 Else
-                    If Tu(StoryIndex) > ModifierTu(StoryIndex) Then
+                    If Tu(FrameIndex) > PhiTcr(FrameIndex) Then
                         ' Scales the current modifier by capacity/demand. With modifier 1, Tu =
                         ' 4.8 and capacity = 2.4 tonf.m, the new modifier is 0.5.
-                        Modifier1(StoryIndex) = Modifier(3) * ModifierTu(StoryIndex) / Tu(StoryIndex)
+                        NewModifier(FrameIndex) = Modifier(3) * PhiTcr(FrameIndex) / Tu(FrameIndex)
                     Else
-                        Modifier1(StoryIndex) = Modifier(3) * ModifierTu(StoryIndex) / Tu(StoryIndex)
+                        NewModifier(FrameIndex) = Modifier(3) * PhiTcr(FrameIndex) / Tu(FrameIndex)
                         ' When demand is below capacity, the ratio would raise the modifier. It is
                         ' capped at 1.
-                        If Modifier1(StoryIndex) > 1 Then
-                            Modifier1(StoryIndex) = 1
+                        If NewModifier(FrameIndex) > 1 Then
+                            NewModifier(FrameIndex) = 1
                         End If
                     End If
                     ' A beam held at 1 adds no error because it cannot be raised further.
                     ' Otherwise the error is |capacity - Tu| in kgf.cm.
-                    If Modifier1(StoryIndex) = 1 Then
-                        MaxValue(StoryIndex) = 0
+                    If NewModifier(FrameIndex) = 1 Then
+                        MaxValue(FrameIndex) = 0
                     Else
-                        MaxValue(StoryIndex) = Math.Abs(ModifierTu(StoryIndex) - Tu(StoryIndex))
+                        MaxValue(FrameIndex) = Math.Abs(PhiTcr(FrameIndex) - Tu(FrameIndex))
                     End If
                 End If
-            Next StoryIndex
-            MaxUsef = 0
-            For StoryIndex = 0 To NumbComb - 1
-                If MaxValue(StoryIndex) > MaxUsef Then
-                    MaxUsef = MaxValue(StoryIndex)
+            Next FrameIndex
+            MaxError = 0
+            For FrameIndex = 0 To NumberSelected - 1
+                If MaxValue(FrameIndex) > MaxError Then
+                    MaxError = MaxValue(FrameIndex)
                 End If
             Next
             ' Writes new modifiers only before the final pass and only while the largest error
             ' exceeds the tolerance.
-            If FMaxStep < CDbl(TextBox2.Text) + 1 And MaxUsef > MaxTolerance Then
+            If FMaxStep < CDbl(TextBox2.Text) + 1 And MaxError > MaxTolerance Then
                 ret = SapModel.SetModelIsLocked(False)
-                For StoryIndex = 0 To NumbComb - 1
-                    ret = SapModel.FrameObj.GetModifiers(SelectedFrames(StoryIndex), Modifier)
-                    Modifier(3) = Modifier1(StoryIndex)
-                    ret = SapModel.FrameObj.SetModifiers(SelectedFrames(StoryIndex), Modifier)
-                Next StoryIndex
+                For FrameIndex = 0 To NumberSelected - 1
+                    ret = SapModel.FrameObj.GetModifiers(SelectedFrames(FrameIndex), Modifier)
+                    Modifier(3) = NewModifier(FrameIndex)
+                    ret = SapModel.FrameObj.SetModifiers(SelectedFrames(FrameIndex), Modifier)
+                Next FrameIndex
             End If
             ' The comparison is strict, so an error exactly equal to the tolerance is not treated
             ' as converged.
-            If MaxUsef < MaxTolerance Then
-                For StoryIndex = 0 To NumbComb - 1
+            If MaxError < MaxTolerance Then
+                For FrameIndex = 0 To NumberSelected - 1
                     ' Row indices assume an empty grid. The Run button is hidden after the first
                     ' run, so TCR runs only once per form.
                     DataGridView1.Rows.Add()
-                    DataGridView1.Rows(StoryIndex).Cells(0).Value = LName(StoryIndex)
-                    DataGridView1.Rows(StoryIndex).Cells(1).Value = DName(StoryIndex)
+                    DataGridView1.Rows(FrameIndex).Cells(0).Value = LName(FrameIndex)
+                    DataGridView1.Rows(FrameIndex).Cells(1).Value = DName(FrameIndex)
                     If RadioButton1.Checked = True Then
-                        DataGridView1.Rows(StoryIndex).Cells(2).Value = ComboBox1.Text
+                        DataGridView1.Rows(FrameIndex).Cells(2).Value = ComboBox1.Text
                     Else
                         If ComboBox2.Text <> "All Design Combo" Then
-                            DataGridView1.Rows(StoryIndex).Cells(2).Value = ComboBox2.Text
+                            DataGridView1.Rows(FrameIndex).Cells(2).Value = ComboBox2.Text
                         Else
-                            DataGridView1.Rows(StoryIndex).Cells(2).Value = ComboBox2.Items(MaxComboIndex(StoryIndex))
+                            DataGridView1.Rows(FrameIndex).Cells(2).Value = ComboBox2.Items(MaxComboIndex(FrameIndex))
                         End If
                     End If
-                    DataGridView1.Rows(StoryIndex).Cells(3).Value = Math.Round(Tu(StoryIndex) / 100000, 3)  'To Ton.m
-                    DataGridView1.Rows(StoryIndex).Cells(4).Value = Math.Round(ModifierTu(StoryIndex) / 100000.0, 3) 'To Ton.m 
-                    ret = SapModel.FrameObj.GetModifiers(SelectedFrames(StoryIndex), Modifier)
+                    DataGridView1.Rows(FrameIndex).Cells(3).Value = Math.Round(Tu(FrameIndex) / 100000, 3)  'To Ton.m
+                    DataGridView1.Rows(FrameIndex).Cells(4).Value = Math.Round(PhiTcr(FrameIndex) / 100000.0, 3) 'To Ton.m 
+                    ret = SapModel.FrameObj.GetModifiers(SelectedFrames(FrameIndex), Modifier)
                     ' No modifier was written on this pass, so the value read back is the one that
                     ' produced the listed Tu.
-                    DataGridView1.Rows(StoryIndex).Cells(5).Value = Math.Round(Modifier(3), 4)
+                    DataGridView1.Rows(FrameIndex).Cells(5).Value = Math.Round(Modifier(3), 4)
                 Next
                 ' FMaxStep equals the number of analyses run.
                 Select Case FMaxStep
@@ -317,23 +317,23 @@ Public Class Form1
 
                 Exit Sub
             ElseIf FMaxStep = CDbl(TextBox2.Text) + 1 Then
-                For StoryIndex = 0 To NumbComb - 1
+                For FrameIndex = 0 To NumberSelected - 1
                     DataGridView1.Rows.Add()
-                    DataGridView1.Rows(StoryIndex).Cells(0).Value = LName(StoryIndex)
-                    DataGridView1.Rows(StoryIndex).Cells(1).Value = DName(StoryIndex)
+                    DataGridView1.Rows(FrameIndex).Cells(0).Value = LName(FrameIndex)
+                    DataGridView1.Rows(FrameIndex).Cells(1).Value = DName(FrameIndex)
                     If RadioButton1.Checked = True Then
-                        DataGridView1.Rows(StoryIndex).Cells(2).Value = ComboBox1.Text
+                        DataGridView1.Rows(FrameIndex).Cells(2).Value = ComboBox1.Text
                     Else
                         If ComboBox2.Text <> "All Design Combo" Then
-                            DataGridView1.Rows(StoryIndex).Cells(2).Value = ComboBox2.Text
+                            DataGridView1.Rows(FrameIndex).Cells(2).Value = ComboBox2.Text
                         Else
-                            DataGridView1.Rows(StoryIndex).Cells(2).Value = ComboBox2.Items(MaxComboIndex(StoryIndex))
+                            DataGridView1.Rows(FrameIndex).Cells(2).Value = ComboBox2.Items(MaxComboIndex(FrameIndex))
                         End If
                     End If
-                    DataGridView1.Rows(StoryIndex).Cells(3).Value = Math.Round(Tu(StoryIndex) / 100000, 3)  'To Ton.m
-                    DataGridView1.Rows(StoryIndex).Cells(4).Value = Math.Round(ModifierTu(StoryIndex) / 100000.0, 3) 'To Ton.m
-                    ret = SapModel.FrameObj.GetModifiers(SelectedFrames(StoryIndex), Modifier)
-                    DataGridView1.Rows(StoryIndex).Cells(5).Value = Math.Round(Modifier(3), 4)
+                    DataGridView1.Rows(FrameIndex).Cells(3).Value = Math.Round(Tu(FrameIndex) / 100000, 3)  'To Ton.m
+                    DataGridView1.Rows(FrameIndex).Cells(4).Value = Math.Round(PhiTcr(FrameIndex) / 100000.0, 3) 'To Ton.m
+                    ret = SapModel.FrameObj.GetModifiers(SelectedFrames(FrameIndex), Modifier)
+                    DataGridView1.Rows(FrameIndex).Cells(5).Value = Math.Round(Modifier(3), 4)
                 Next
                 MsgBox("Compelete but Tolerance Not OK!")
             End If
@@ -435,7 +435,7 @@ Public Class Form1
         Dim ret As Integer = -1
         Dim FileText As String = System.IO.File.ReadAllText(SapModel.GetModelFilename())
         Dim FileTextLines As Integer = System.IO.File.ReadAllLines(SapModel.GetModelFilename()).Length 'get number of lines in file
-        Dim Text() As String
+        Dim Lines() As String
         Dim i As Integer
         Dim j As Integer
 
@@ -443,7 +443,7 @@ Public Class Form1
         ' save
         ret = SapModel.File.Save("")
 
-        Text = Split(FileText, vbNewLine)
+        Lines = Split(FileText, vbNewLine)
         j = -1
         ' Must stay item 0 with this exact text. TCR compares against it and starts its
         ' combination loop at index 1.
@@ -453,9 +453,9 @@ Public Class Form1
         ' that next line, the name is taken as the characters from position 10 to two before the
         ' first space found from position 10. With the space at 20, that is positions 10 to 18.
         For i = 10 To FileTextLines - 1 Step 1
-            j = Text(i - 1).IndexOf("DESIGN ""Concrete""  COMBOTYPE")
+            j = Lines(i - 1).IndexOf("DESIGN ""Concrete""  COMBOTYPE")
             If j > 0 Then
-                ComboBox2.Items.Add(Mid(Text(i), 10, InStr(10, Text(i), " ") - 11))
+                ComboBox2.Items.Add(Mid(Lines(i), 10, InStr(10, Lines(i), " ") - 11))
             End If
         Next
 
