@@ -19,7 +19,7 @@ namespace EnveComboCreator
         {
             // Wired before InitializeComponent so the plugin host is notified however the form is
             // closed.
-            Closing += FramesFromTextForm_Closing;
+            Closing += Form1_Closing;
 
 
 
@@ -763,12 +763,11 @@ namespace EnveComboCreator
         /// keeps only the last API status.
         /// </summary>
         long ret;
-        long NumberNames;
+        int NumberNames;
         string[] MyName;
         int k;
 
         ETABSv17.cSapModel SapModel;
-        ETABSv17.cOAPI EtabsObject;
         ETABSv17.cOAPI myETABSObject;
 
         // This callback is called when the plugin is started.This callback provides
@@ -796,7 +795,7 @@ namespace EnveComboCreator
             ISapPlugin = inISapPlugin;
         }
 
-        private void FramesFromTextForm_Closing(object sender, System.ComponentModel.CancelEventArgs e)
+        private void Form1_Closing(object sender, System.ComponentModel.CancelEventArgs e)
         {
             // Tells ETABS the plugin has ended, with 0 as the finish status. Runs on every close,
             // including the Close button, and throws if setSapModel was never called because
@@ -810,25 +809,17 @@ namespace EnveComboCreator
             // running.
             myETABSObject = (ETABSv17.cOAPI)Interaction.GetObject(null, "CSI.ETABS.API.ETABSObject");
             ETABSv17.cSapModel SapModel = myETABSObject.SapModel;
-            // The API takes the count as int by reference while the field is long; checked throws
-            // OverflowException instead of wrapping if the stored value exceeds int range. The
-            // incoming value is overwritten by GetNameList.
-            int numberNames = checked((int)NumberNames);
-            // GetNameList fills numberNames and MyName from the model; ret holds the API status
+            // GetNameList fills NumberNames and MyName from the model; ret holds the API status
             // code and is not inspected, so a failed call still reaches the loop with whatever
             // NumberNames and MyName hold.
-            ret = SapModel.RespCombo.GetNameList(ref numberNames, ref MyName);
-            NumberNames = numberNames;
-            {
-                var withBlock = this;
-                // Counts from 1 to NumberNames and reads MyName[k - 1], so a count of 3 reads
-                // indices 0, 1 and 2. A count of zero adds nothing. The list is filled anew on each
-                // import, leaving out the names already moved to ListBox2.
-                ListBox1.Items.Clear();
-                for (k = 1; k <= NumberNames; k++)
-                    if (!ListBox2.Items.Contains(MyName[k - 1]))
-                        ListBox1.Items.Add(MyName[k - 1]);
-            }
+            ret = SapModel.RespCombo.GetNameList(ref NumberNames, ref MyName);
+            // Counts from 1 to NumberNames and reads MyName[k - 1], so a count of 3 reads
+            // indices 0, 1 and 2. A count of zero adds nothing. The list is filled anew on each
+            // import, leaving out the names already moved to ListBox2.
+            ListBox1.Items.Clear();
+            for (k = 1; k <= NumberNames; k++)
+                if (!ListBox2.Items.Contains(MyName[k - 1]))
+                    ListBox1.Items.Add(MyName[k - 1]);
 
             // Shown after every import, including when GetNameList returned no names.
             Interaction.MsgBox("Load Combinations Imported", MsgBoxStyle.Information, "ETABS Envelope Combination Creator");// My Message, My Style, My Title Text
@@ -869,22 +860,19 @@ namespace EnveComboCreator
                 return;
             }
 
+            // Adds every entry of ListBox2 in list order, whether or not it is selected; an
+            // empty ListBox2 leaves the new combination with no members.
+            for (k = 0; k <= ListBox2.Items.Count - 1; k++)
             {
-                var withBlock = this;
-                // Adds every entry of ListBox2 in list order, whether or not it is selected; an
-                // empty ListBox2 leaves the new combination with no members.
-                for (k = 0; k <= ListBox2.Items.Count - 1; k++)
-                {
-                    // Declared inside the loop because SetCaseList takes the type by reference and
-                    // could change it between calls.
-                    var mytype = ETABSv17.eCNameType.LoadCombo;
-                    // Each member enters the envelope with scale factor 1.
-                    double myscale = 1;
-                    mycases = Conversions.ToString(ListBox2.Items[k]);
-                    // Every member is added as a load combination, since all entries came from the
-                    // RespCombo name list.
-                    ret = SapModel.RespCombo.SetCaseList(TextBox1.Text, ref mytype, mycases, myscale);
-                }
+                // Declared inside the loop because SetCaseList takes the type by reference and
+                // could change it between calls.
+                var mytype = ETABSv17.eCNameType.LoadCombo;
+                // Each member enters the envelope with scale factor 1.
+                double myscale = 1;
+                mycases = Conversions.ToString(ListBox2.Items[k]);
+                // Every member is added as a load combination, since all entries came from the
+                // RespCombo name list.
+                ret = SapModel.RespCombo.SetCaseList(TextBox1.Text, ref mytype, mycases, myscale);
             }
 
             // Shown after the loop whatever values SetCaseList returned in ret.
