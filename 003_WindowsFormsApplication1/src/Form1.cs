@@ -10,9 +10,9 @@ namespace WindowsFormsApplication1
         /// <summary>
         /// Form1 draws the elastic spectrum curves for the chosen edition, soil class and risk
         /// level. It follows the cursor with a marker and a value readout, and writes curve points
-        /// to a text file. namme holds the file name the save dialog proposes.
+        /// to a text file. name holds the file name the save dialog proposes.
         /// </summary>
-        string namme;
+        string name;
         /// <summary>
         /// ver is 3 or 4 for a single edition and 2 for both. soil 1 to 4 matches the radio buttons
         /// I, II, III, VI, and risk 1 to 4 runs Low, Intermediate, High, Very High. The defaults
@@ -510,7 +510,7 @@ namespace WindowsFormsApplication1
             int shown = ver;
             ver = Convert.ToInt32(label9.Text);
 
-            // Only editions 3 and 4 get a name. Any other value leaves namme as it was, which is
+            // Only editions 3 and 4 get a name. Any other value leaves name as it was, which is
             // null before the first export.
             switch (ver)
             {
@@ -521,16 +521,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "3th Edition, Soil(I), Risk(Low)";
+                                    name = "3th Edition, Soil(I), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "3th Edition, Soil(I), Risk(Intermediate)";
+                                    name = "3th Edition, Soil(I), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "3th Edition, Soil(I), Risk(High)";
+                                    name = "3th Edition, Soil(I), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "3th Edition, Soil(I), Risk(Very High)";
+                                    name = "3th Edition, Soil(I), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -538,16 +538,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "3th Edition, Soil(II), Risk(Low)";
+                                    name = "3th Edition, Soil(II), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "3th Edition, Soil(II), Risk(Intermediate)";
+                                    name = "3th Edition, Soil(II), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "3th Edition, Soil(II), Risk(High)";
+                                    name = "3th Edition, Soil(II), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "3th Edition, Soil(II), Risk(Very High)";
+                                    name = "3th Edition, Soil(II), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -555,16 +555,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "3th Edition, Soil(III), Risk(Low)";
+                                    name = "3th Edition, Soil(III), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "3th Edition, Soil(III), Risk(Intermediate)";
+                                    name = "3th Edition, Soil(III), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "3th Edition, Soil(III), Risk(High)";
+                                    name = "3th Edition, Soil(III), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "3th Edition, Soil(III), Risk(Very High)";
+                                    name = "3th Edition, Soil(III), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -572,16 +572,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "3th Edition, Soil(VI), Risk(Low)";
+                                    name = "3th Edition, Soil(VI), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "3th Edition, Soil(VI), Risk(Intermediate)";
+                                    name = "3th Edition, Soil(VI), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "3th Edition, Soil(VI), Risk(High)";
+                                    name = "3th Edition, Soil(VI), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "3th Edition, Soil(VI), Risk(Very High)";
+                                    name = "3th Edition, Soil(VI), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -594,16 +594,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "4th Edition, Soil(I), Risk(Low)";
+                                    name = "4th Edition, Soil(I), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "4th Edition, Soil(I), Risk(Intermediate)";
+                                    name = "4th Edition, Soil(I), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "4th Edition, Soil(I), Risk(High)";
+                                    name = "4th Edition, Soil(I), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "4th Edition, Soil(I), Risk(Very High)";
+                                    name = "4th Edition, Soil(I), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -611,16 +611,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "4th Edition, Soil(II), Risk(Low)";
+                                    name = "4th Edition, Soil(II), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "4th Edition, Soil(II), Risk(Intermediate)";
+                                    name = "4th Edition, Soil(II), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "4th Edition, Soil(II), Risk(High)";
+                                    name = "4th Edition, Soil(II), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "4th Edition, Soil(II), Risk(Very High)";
+                                    name = "4th Edition, Soil(II), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -628,16 +628,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "4th Edition, Soil(III), Risk(Low)";
+                                    name = "4th Edition, Soil(III), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "4th Edition, Soil(III), Risk(Intermediate)";
+                                    name = "4th Edition, Soil(III), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "4th Edition, Soil(III), Risk(High)";
+                                    name = "4th Edition, Soil(III), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "4th Edition, Soil(III), Risk(Very High)";
+                                    name = "4th Edition, Soil(III), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -645,16 +645,16 @@ namespace WindowsFormsApplication1
                             switch (risk)
                             {
                                 case 1:
-                                    namme = "4th Edition, Soil(VI), Risk(Low)";
+                                    name = "4th Edition, Soil(VI), Risk(Low)";
                                     break;
                                 case 2:
-                                    namme = "4th Edition, Soil(VI), Risk(Intermediate)";
+                                    name = "4th Edition, Soil(VI), Risk(Intermediate)";
                                     break;
                                 case 3:
-                                    namme = "4th Edition, Soil(VI), Risk(High)";
+                                    name = "4th Edition, Soil(VI), Risk(High)";
                                     break;
                                 case 4:
-                                    namme = "4th Edition, Soil(VI), Risk(Very High)";
+                                    name = "4th Edition, Soil(VI), Risk(Very High)";
                                     break;
                             }
                             break;
@@ -666,7 +666,7 @@ namespace WindowsFormsApplication1
             saveFileDialog1.InitialDirectory = @"C:\";
             saveFileDialog1.RestoreDirectory = true ;
             saveFileDialog1.Filter = "txt files (*.txt)|*.txt";
-            saveFileDialog1.FileName = namme;
+            saveFileDialog1.FileName = name;
             if (saveFileDialog1.ShowDialog() == DialogResult.OK)
             {
                 String filename = saveFileDialog1.FileName;
@@ -766,7 +766,7 @@ namespace WindowsFormsApplication1
 
             // Maps the mouse x pixel to a period: x = 124 gives (124 - 44) / 80 = 1.0. Positions
             // left of x = 44 clamp to 0, which shows no marker.
-            t = Convert.ToDouble((e.X - 44) / 80.0);
+            t = (e.X - 44) / 80.0;
 
             if (t < 0)
             {
